@@ -38,8 +38,7 @@ Public Class FrmEclairage
         OpenFileDialog1.Filter = "Fichiers textes (*.txt)|*.txt|Tous les fichiers (*.*)|*.*"
         OpenFileDialog1.FilterIndex = 1
         OpenFileDialog1.RestoreDirectory = True
-        OpenFileDialog1.ShowDialog()
-        If OpenFileDialog1.FileName <> "" Then
+        If OpenFileDialog1.ShowDialog() = DialogResult.OK Then
             ' The previous project is cleared first so its values do not mix with the file being
             ' read.
             General.Mise_a_zero_generale()
@@ -99,9 +98,7 @@ Public Class FrmEclairage
             SaveFileDialog1.Filter = "Fichiers textes (*.txt)|*.txt|Tous les fichiers (*.*)|*.*"
             SaveFileDialog1.FilterIndex = 1
             SaveFileDialog1.RestoreDirectory = True
-            SaveFileDialog1.ShowDialog()
-
-            If SaveFileDialog1.FileName <> "" Then
+            If SaveFileDialog1.ShowDialog() = DialogResult.OK Then
                 General.l_strFileName = SaveFileDialog1.FileName
 
                 ' Ecriture_Fichier takes no argument and reads the path from

@@ -22,19 +22,23 @@ Public Partial Class frmEdit
         schemin_fichier = ""
         initialiser_menu_fichiers_recents()
         initialiser_a_partir_options()
+        ' Under Mono the items that the first layout put in the overflow keep stale positions
+        ' until the tool strip is laid out again.
+        ToolStrip1.PerformLayout()
     End Sub
 
 
     Public Sub Affichage_frmEdit(ByVal fichier As String)
         Dim RepApplic As String = My.Application.Info.DirectoryPath
+        ' The form is shown before the load: a RichTextBox whose window is created after LoadFile
+        ' loses the loaded formatting under Mono. On a load failure the form stays visible.
+        Me.Visible = True
         Try
-            ' On a load failure the message is shown and the form still becomes visible.
             RichTextBox1.LoadFile(fichier, RichTextBoxStreamType.RichText)
         Catch exc As Exception
             Dim message As String = "Problème d'affichage" & vbCrLf & "Exception: " & exc.Message & exc.StackTrace
             MsgBox(message, MsgBoxStyle.Exclamation, Me.Text)
         End Try
-        Me.Visible = True
     End Sub
 
 
@@ -141,6 +145,12 @@ Public Partial Class frmEdit
 
     End Sub
 
+
+    Private Sub NouveauToolStripButton_Click(ByVal sender As Object, ByVal e As EventArgs) Handles NouveauToolStripButton.Click
+
+        nouveau()
+
+    End Sub
 
     Private Sub OuvrirToolStripButton_Click(ByVal sender As Object, ByVal e As EventArgs) Handles OuvrirToolStripButton.Click
 
@@ -472,6 +482,20 @@ Public Partial Class frmEdit
 
         End Try
 
+    End Sub
+
+    ''' <summary>
+    ''' Nouveau document vide, sans fichier : Enregistrer passera par Enregistrer sous
+    ''' </summary>
+    Public Sub nouveau()
+        Try
+            RichTextBox1.Clear()
+            schemin_fichier = ""
+            document_modifie = False
+            Me.Text = "Nouveau document"
+        Catch exc As Exception
+
+        End Try
     End Sub
 
     Public Sub enregistrer()
