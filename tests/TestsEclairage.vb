@@ -159,6 +159,22 @@ Public Class TestsEclairage
         End Using
     End Sub
 
+    ''' <summary>
+    ''' Quitter et la case de fermeture posent la question ; sans Oui le programme reste.
+    ''' </summary>
+    <Fact>
+    Sub Quitter_sans_Oui_garde_le_programme()
+        Using fen As New FrmEclairage()
+            fen.Show()
+            Dim vues = Fermer_fenetres(Sub()
+                                           fen.mnuQuitter.PerformClick()
+                                           fen.Close()
+                                       End Sub)
+            Assert.Equal(2, vues.Where(Function(v) v.Contains("Voulez-vous quitter l'application ?")).Count())
+            Assert.True(fen.Visible)
+        End Using
+    End Sub
+
     <Fact>
     Sub Aide_sans_lecteur_donne_le_message()
         Using fen As New FrmEclairage()

@@ -126,4 +126,10 @@ Public Class TestsEdition
         Assert.Equal("le mondele", editeur.RichTextBox1.Text.TrimEnd(ChrW(10)))
     End Sub
 
+    <Fact>
+    Sub Quitter_ferme_l_editeur()
+        editeur.QuitterToolStripMenuItem.PerformClick()
+        Assert.True(editeur.IsDisposed)
+    End Sub
+
 End Class
