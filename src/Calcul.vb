@@ -94,7 +94,7 @@ Module Calcul
         rendB = rend * Ut
         ' Example: Ecl 300 lux, area 50 m², d 1.25 and rendB 0.56 give 33482 lm. If rendB is 0,
         ' this becomes Infinity and CInt fails with an OverflowException before any note is
-        ' written.
+        ' written; Executer shows it in a message.
         flTot = Ecl * (a * b) * d / rendB
         ' Fix truncates and then one is added, so a fitting is added even on an exact division.
         ' Example: 33482 / (2 * 3000) = 5.58, giving 5 + 1 = 6 fittings.
@@ -108,7 +108,8 @@ Module Calcul
         nomproduit = "(A compléter)"
         Dim Redacteur As String
         Redacteur = "(A compléter)"
-        Dim rtfAnsiText As New RtfAnsiTextWriter(oWriter, New System.Drawing.Font(Drawing.FontFamily.GenericSerif, 12, Drawing.FontStyle.Regular))
+        Dim police As New System.Drawing.Font(Drawing.FontFamily.GenericSerif, 12, Drawing.FontStyle.Regular)
+        Dim rtfAnsiText As New RtfAnsiTextWriter(oWriter, police)
 
         ' Titre
         rtfAnsiText.WriteStartGroup()
@@ -187,9 +188,10 @@ Module Calcul
         sNomFichier = sNomPath + "\" + nnoommm
 
         rtfAnsiText.Generate()
+        police.Dispose()
 
         sTexte = oWriter.ToString
-        ' This write is outside the Try, so a file error escapes this Sub without the message box.
+        ' This write is outside the Try, so a file error escapes this Sub to Executer's message.
         System.IO.File.WriteAllText(sNomFichier, sTexte)
 
         'Méthode d'affichage du choix utilisateur

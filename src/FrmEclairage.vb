@@ -120,19 +120,20 @@ Public Class FrmEclairage
             'si reponse="Oui" on ferme l'application
             Dim proc As Process
             Dim processes() As Process
-            ' UBound > 0 means at least two processes carry this program's name; all of them, this
-            ' one included, are then killed.
+            ' UBound > 0 means at least two processes carry this program's name; only this one is
+            ' then killed, the other instances keep running with their work.
             If UBound(System.Diagnostics.Process.GetProcessesByName(Process.GetCurrentProcess.ProcessName)) > 0 Then
                 For Each proc In System.Diagnostics.Process.GetProcessesByName(Process.GetCurrentProcess.ProcessName)
-                    proc.Kill()
+                    If proc.Id = Process.GetCurrentProcess.Id Then proc.Kill()
                 Next
             End If
             'fermeture des instances excels
             processes = Process.GetProcesses
             For Each proc In processes
-                ' UCase makes the match case-insensitive, so every process named EXCEL is killed,
-                ' not only ones this program opened.
-                If UCase(proc.ProcessName) = "EXCEL" Then proc.Kill()
+                ' UCase makes the match case-insensitive. Only an instance opened in the background
+                ' while this program ran (no window, started after it) is killed: the user's
+                ' spreadsheet windows and an Excel already running are left alone.
+                If UCase(proc.ProcessName) = "EXCEL" AndAlso proc.MainWindowHandle = IntPtr.Zero AndAlso proc.StartTime > Process.GetCurrentProcess.StartTime Then proc.Kill()
             Next
             End
         End If
@@ -150,7 +151,12 @@ Public Class FrmEclairage
 
     Private Sub mnuExecuter_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuExecuter.Click
         'Execution du projet
-        Calcul.Calcul_Eclairage()
+        Try
+            Calcul.Calcul_Eclairage()
+        Catch ex As Exception
+            ' Un projet vide ou incomplet (nombre de lampes, flux ou rendement nul) fait échouer le calcul.
+            MsgBox("Impossible d'exécuter le calcul" & vbCrLf & "Exception: " & ex.Message, MsgBoxStyle.Exclamation, Me.Text)
+        End Try
     End Sub
 
     Private Sub mnuAide_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuAide.Click

@@ -83,9 +83,10 @@ Public Class frmProjet
     End Sub
     Private Sub btnOK_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles btnOK.Click
         Dim Organe As Boolean = True
-        ' Reads the boxes before Dispose, while the controls still exist. The dialog closes even
-        ' after the format message.
-        Lecture()
+        ' Reads the boxes before Dispose, while the controls still exist. After the format message
+        ' the dialog stays open so the box can be corrected.
+        Lecture(Organe)
+        If Not Organe Then Return
         Me.Dispose()
         Me.Finalize()
     End Sub
@@ -121,26 +122,28 @@ Public Class frmProjet
             Textmur.Text = M
             Dim Pu As String = Format(General.Uplanutile, "0.00")
             Textplutil.Text = Pu
-            ' With the "##" pattern a zero prints as an empty string and 4.6 prints as "5".
-            Dim StrNb As String = Format(General.nb, "##")
+            ' The "#0" pattern keeps one digit, so a zero prints as "0" and reads back with CInt.
+            Dim StrNb As String = Format(General.nb, "#0")
             Textnb.Text = StrNb
-            Dim Flux As String = Format(General.Flux, "##")
+            Dim Flux As String = Format(General.Flux, "#0")
             Textflux.Text = Flux
             Dim rend As String = Format(General.rend, "0.00")
             Textrend.Text = rend
-            Dim Ecl As String = Format(General.Ecl, "####")
+            Dim Ecl As String = Format(General.Ecl, "###0")
             TextEcl.Text = Ecl
         End If
     End Sub
     ''' <summary>
-    ''' Reads every box into the shared values in the order listed. When one box fails to convert,
-    ''' the values before it have already been stored and those after it keep their old contents.
-    ''' Only the message below is shown.
+    ''' Reads every box into the shared values in the order listed. Every box is converted once
+    ''' before anything is stored, so when one box fails to convert the shared values keep their
+    ''' old contents, the message below is shown and bOK stays False.
     ''' </summary>
-    Private Sub Lecture()
+    Private Sub Lecture(ByRef bOK As Boolean)
+        bOK = False
         Try
             'Lecture des zones de Textes
             '#####################
+            Dim essai() As Double = {CDbl(Texta.Text), CDbl(Textb.Text), CDbl(Texth1.Text), CDbl(Textd.Text), CDbl(Textpl.Text), CDbl(Textmur.Text), CDbl(Textplutil.Text), CInt(Textnb.Text), CInt(Textflux.Text), CDbl(Textrend.Text), CInt(TextEcl.Text)}
             local = TextNom.Text
             ' CDbl follows the current regional settings, as Format does in Affichage, so a saved
             ' value shown as "2,50" reads back in the same culture.
@@ -157,6 +160,7 @@ Public Class frmProjet
             Flux = CInt(Textflux.Text)
             rend = CDbl(Textrend.Text)
             Ecl = CInt(TextEcl.Text)
+            bOK = True
         Catch EX As Exception
             Dim message As String
             message = "Le format des données entrées n'est pas valide"

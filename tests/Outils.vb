@@ -74,3 +74,26 @@ Module Outils
     End Sub
 
 End Module
+
+''' <summary>
+''' Programme de l'essai de Quitter, lancé dans son propre processus puisque Quitter termine le
+''' processus : ouvre la fenêtre principale, choisit Fichier > Quitter et répond Oui.
+''' </summary>
+Module Programme_Quitter
+
+    Sub Main()
+        Dim fen As New FrmEclairage()
+        fen.Show()
+        Dim minuterie As New Timer With {.Interval = 100}
+        AddHandler minuterie.Tick, Sub()
+                                       For Each f As Form In Application.OpenForms.Cast(Of Form)().ToList()
+                                           If f.Modal AndAlso f.Visible Then
+                                               f.DialogResult = DialogResult.Yes
+                                           End If
+                                       Next
+                                   End Sub
+        minuterie.Start()
+        fen.mnuQuitter.PerformClick()
+    End Sub
+
+End Module

@@ -62,7 +62,24 @@ Public Class TestsEclairage
             projet.Texta.Text = "10"
             Dim vues = Fermer_fenetres(Sub() projet.btnOK.PerformClick())
             Assert.Contains(vues, Function(v) v.Contains("Le format des données entrées n'est pas valide"))
-            Assert.Equal(10.0, General.a)
+            ' Rien n'est enregistré et la fenêtre reste ouverte pour corriger la zone.
+            Assert.Equal(0.0, General.a)
+            Assert.False(projet.IsDisposed)
+        End Using
+    End Sub
+
+    <Fact>
+    Sub Projet_valeurs_nulles_affichees_et_relues()
+        Projet_exemple()
+        General.nb = 0
+        General.Flux = 0
+        General.Ecl = 0
+        Using projet As New frmProjet()
+            projet.Show()
+            Assert.Equal({"0", "0", "0"}, {projet.Textnb.Text, projet.Textflux.Text, projet.TextEcl.Text})
+            Dim vues = Fermer_fenetres(Sub() projet.btnOK.PerformClick())
+            Assert.Empty(vues)
+            Assert.True(projet.IsDisposed)
         End Using
     End Sub
 
@@ -91,8 +108,12 @@ Public Class TestsEclairage
 
     <Fact>
     Sub Executer_ecrit_la_note_et_l_ouvre_dans_l_editeur()
-        Projet_exemple()
         Using fen As New FrmEclairage()
+            ' Sans projet, le calcul échoue sur un message, sans note.
+            Dim vues = Fermer_fenetres(Sub() fen.mnuExecuter.PerformClick())
+            Assert.Contains(vues, Function(v) v.Contains("Impossible d'exécuter le calcul"))
+            Assert.Empty(Directory.GetFiles(sDossier))
+            Projet_exemple()
             fen.mnuExecuter.PerformClick()
         End Using
         Assert.Single(Directory.GetFiles(sDossier, "Eclairage_*.rtf"))
@@ -172,6 +193,25 @@ Public Class TestsEclairage
                                        End Sub)
             Assert.Equal(2, vues.Where(Function(v) v.Contains("Voulez-vous quitter l'application ?")).Count())
             Assert.True(fen.Visible)
+        End Using
+    End Sub
+
+    ''' <summary>
+    ''' Quitter répondu Oui, dans un processus à part (Programme_Quitter) : un Excel déjà ouvert et
+    ''' une autre instance, qui porte le nom du programme, continuent de tourner.
+    ''' </summary>
+    <Theory>
+    <InlineData("EXCEL")>
+    <InlineData("Eclairage.Tests")>
+    Sub Quitter_Oui_laisse_les_autres_processus(ByVal sNom As String)
+        Dim sAutre As String = Path.Combine(sDossier, sNom)
+        File.Copy("/bin/sleep", sAutre)
+        Using autre As Diagnostics.Process = Diagnostics.Process.Start(sAutre, "60")
+            Using programme As Diagnostics.Process = Diagnostics.Process.Start("mono", New Uri(Reflection.Assembly.GetExecutingAssembly().CodeBase).LocalPath)
+                Assert.True(programme.WaitForExit(30000))
+            End Using
+            Assert.False(autre.HasExited)
+            autre.Kill()
         End Using
     End Sub
 
