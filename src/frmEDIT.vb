@@ -223,7 +223,7 @@ Public Partial Class frmEdit
         Try
             ' Any exception, such as a family name that FontFamily rejects, is ignored and the
             ' selection stays unchanged.
-            If cboFontFamily.Text <> "" Or Not IsNumeric(cboFontFamily.Text) Then
+            If cboFontFamily.Text <> "" And Not IsNumeric(cboFontFamily.Text) Then
 
                 ' The current style is read first so that only the family changes and size,
                 ' effects and colours are kept.
@@ -267,13 +267,14 @@ Public Partial Class frmEdit
     End Sub
 
     ''' <summary>
-    ''' Typed size text reaches CInt only when it is non-empty and numeric. Otherwise the last edit
-    ''' of the text box is undone and nothing is applied.
+    ''' Typed size text reaches CInt only when it is non-empty and numeric. Otherwise nothing is
+    ''' applied, and text that is not a number goes back to the size shown before it; the document
+    ''' is left alone.
     ''' </summary>
     Private Sub cboTaille_TextChanged(ByVal sender As Object, ByVal e As EventArgs) Handles cboTaille.TextChanged
         Try
             If cboTaille.Text = "" Or Not IsNumeric(cboTaille.Text) Then
-                RichTextBox1.Undo()
+                If cboTaille.Text <> "" Then cboTaille.Text = CStr(sTailleselectionnee)
                 Return
             End If
             recuperer_style_selection()
@@ -1125,7 +1126,8 @@ Public Partial Class frmEdit
                 .Title = "Choisir une image ..."
             End With
             If SelectImage.ShowDialog() = Windows.Forms.DialogResult.OK Then
-                ' A file that Bitmap cannot read throws, and the catch leaves the text unchanged.
+                ' A file that Bitmap cannot read throws, and the catch shows why and leaves the text
+                ' unchanged.
                 Dim bm As New Bitmap(SelectImage.FileName)
                 ' The image goes in through the clipboard, which replaces what the user had
                 ' copied. False means it is not left there after the application exits.
@@ -1133,7 +1135,8 @@ Public Partial Class frmEdit
                 RichTextBox1.Paste(DataFormats.GetFormat(DataFormats.Bitmap))
             End If
         Catch exc As Exception
-
+            Dim message As String = exc.Message & exc.StackTrace
+            MsgBox(message, MsgBoxStyle.Exclamation, Me.Text)
         End Try
 
     End Sub
@@ -1143,8 +1146,8 @@ Public Partial Class frmEdit
     ''' </summary>
     Public Sub apercu_avant_impression()
 
-        ' The preview runs the same PrintPage handler as printing, so it moves the same start
-        ' position and page counter.
+        ' The preview runs the same PrintPage handler as printing; BeginPrint puts the start
+        ' position and page counter back for each of them.
         Dim PrintPreviewDialog1 As New PrintPreviewDialog()
         PrintPreviewDialog1.WindowState = FormWindowState.Maximized
         PrintPreviewDialog1.Document = PrintDocument1
@@ -1165,6 +1168,12 @@ Public Partial Class frmEdit
         End If
 
 
+    End Sub
+
+    Private Sub PrintDocument1_BeginPrint(ByVal sender As Object, ByVal e As System.Drawing.Printing.PrintEventArgs) Handles PrintDocument1.BeginPrint
+        'chaque aperçu ou impression repart du premier caractère et de la page 1
+        m_nFirstCharOnPage = 0
+        ipage = 1
     End Sub
 
     Private Sub PrintDocument1_PrintPage(ByVal sender As System.Object, ByVal e As System.Drawing.Printing.PrintPageEventArgs) Handles PrintDocument1.PrintPage
@@ -1208,6 +1217,8 @@ Public Partial Class frmEdit
         Else
             e.HasMorePages = False
         End If
+        font.Dispose()
+        aPen.Dispose()
 
     End Sub
 
@@ -1342,9 +1353,9 @@ Public Partial Class frmEdit
     Const EM_FORMATRANGE As Integer = (WM_USER + 57)
     Const EM_GETCHARFORMAT As Integer = (WM_USER + 58)
     Const EM_SETCHARFORMAT As Integer = (WM_USER + 68)
-    Dim SCF_SELECTION As Integer
-    Dim SCF_WORD As Integer
-    Dim SCF_ALL As Integer
+    Const SCF_SELECTION As Integer = &H1
+    Const SCF_WORD As Integer = &H2
+    Const SCF_ALL As Integer = &H4
 
     Const CFM_BOLD As Long = &H1L
     Const CFM_ITALIC As Long = &H2L
@@ -1391,8 +1402,9 @@ Public Partial Class frmEdit
         Marshal.StructureToPtr(cf, lParam, False)
 
         Dim res As Integer = SendMessage(RichTextBox1.Handle, EM_SETCHARFORMAT, SCF_SELECTION, lParam)
+        Marshal.FreeCoTaskMem(lParam)
 
-        If res = 0 Then
+        If res <> 0 Then
             Return True
         Else
             Return False
@@ -1411,8 +1423,9 @@ Public Partial Class frmEdit
         Marshal.StructureToPtr(cf, lParam, False)
 
         Dim res As Integer = SendMessage(RichTextBox1.Handle, EM_SETCHARFORMAT, SCF_SELECTION, lParam)
+        Marshal.FreeCoTaskMem(lParam)
 
-        If res = 0 Then
+        If res <> 0 Then
             Return True
         Else
             Return False
@@ -1461,9 +1474,10 @@ Public Partial Class frmEdit
         Dim lParam As IntPtr = Marshal.AllocCoTaskMem(Marshal.SizeOf(cf))
         Marshal.StructureToPtr(cf, lParam, False)
 
-        Dim res As Integer = SendMessage(Handle, EM_SETCHARFORMAT, SCF_SELECTION, lParam)
+        Dim res As Integer = SendMessage(RichTextBox1.Handle, EM_SETCHARFORMAT, SCF_SELECTION, lParam)
+        Marshal.FreeCoTaskMem(lParam)
 
-        If res = 0 Then
+        If res <> 0 Then
             Return True
         Else
             Return False

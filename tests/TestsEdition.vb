@@ -89,6 +89,13 @@ Public Class TestsEdition
         Assert.Equal(14.0F, editeur.RichTextBox1.SelectionFont.Size)
         editeur.cboTaille.Text = "30"
         Assert.Equal(30.0F, editeur.RichTextBox1.SelectionFont.Size)
+        ' Une taille effacée ou qui n'est pas un nombre ne touche pas au document ; le texte qui
+        ' n'est pas un nombre reprend la taille affichée.
+        editeur.cboTaille.Text = ""
+        editeur.cboTaille.Text = "3a"
+        Assert.Equal("30", editeur.cboTaille.Text)
+        Assert.Equal(30.0F, editeur.RichTextBox1.SelectionFont.Size)
+        Assert.Equal("Bonjour le monde", editeur.RichTextBox1.Text)
         Assert.Contains(FontFamily.GenericSansSerif.Name, editeur.cboFontFamily.Items.Cast(Of String)())
     End Sub
 
