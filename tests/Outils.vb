@@ -19,9 +19,10 @@ Module Outils
 
     ''' <summary>
     ''' Exécute l'action en fermant chaque fenêtre modale (MsgBox, boîte de dialogue) dès qu'elle
-    ''' s'affiche ; rend pour chacune son titre, son message et le texte de ses étiquettes.
+    ''' s'affiche ; rend pour chacune son titre, son message et le texte de ses étiquettes. Avec une
+    ''' réponse, la fenêtre se ferme sur cette réponse (Oui d'une MsgBox, par exemple).
     ''' </summary>
-    Function Fermer_fenetres(ByVal action As Action) As List(Of String)
+    Function Fermer_fenetres(ByVal action As Action, Optional ByVal reponse As DialogResult = DialogResult.None) As List(Of String)
         Dim vues As New List(Of String)
         Dim minuterie As New Timer With {.Interval = 100}
         AddHandler minuterie.Tick, Sub()
@@ -31,7 +32,7 @@ Module Outils
                                                Dim champ = f.GetType().GetField("msgbox_text", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance)
                                                Dim message As Object = If(champ Is Nothing, "", champ.GetValue(f))
                                                vues.Add(f.Text & " | " & CStr(message) & " | " & String.Join(" ", f.Controls.OfType(Of Label)().Select(Function(l) l.Text)))
-                                               f.Close()
+                                               If reponse = DialogResult.None Then f.Close() Else f.DialogResult = reponse
                                            End If
                                        Next
                                    End Sub
@@ -84,16 +85,7 @@ Module Programme_Quitter
     Sub Main()
         Dim fen As New FrmEclairage()
         fen.Show()
-        Dim minuterie As New Timer With {.Interval = 100}
-        AddHandler minuterie.Tick, Sub()
-                                       For Each f As Form In Application.OpenForms.Cast(Of Form)().ToList()
-                                           If f.Modal AndAlso f.Visible Then
-                                               f.DialogResult = DialogResult.Yes
-                                           End If
-                                       Next
-                                   End Sub
-        minuterie.Start()
-        fen.mnuQuitter.PerformClick()
+        Fermer_fenetres(Sub() fen.mnuQuitter.PerformClick(), DialogResult.Yes)
     End Sub
 
 End Module
