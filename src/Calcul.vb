@@ -5,7 +5,7 @@ Module Calcul
 
         ' modif du 08/10/2010 (reglage bug pour ht=13 m et rendement supérieur à 50%)
 
-        Dim nnoommm As String
+        Dim sNomNote As String
         Dim DateDuJour As String
 
         'definition de la constante
@@ -20,7 +20,7 @@ Module Calcul
         Dim sNomFichier As String
         Dim nControleur As Integer
         Dim sTexte As String
-        Dim sToto1 As String
+        Dim sMessage As String
 
         Dim sNomPath As String
 
@@ -180,12 +180,12 @@ Module Calcul
 
         ' Date.Now is read a second time here, so the file name can differ by a second from the
         ' date shown in the header.
-        nnoommm = "Eclairage_" + Mise_en_Forme_date(Date.Now) + ".rtf"
+        sNomNote = "Eclairage_" + Mise_en_Forme_date(Date.Now) + ".rtf"
         ' The note is saved in the current directory, which may differ from the program folder. A
         ' file with the same name is overwritten.
         sNomPath = System.IO.Directory.GetCurrentDirectory().ToString
 
-        sNomFichier = sNomPath + "\" + nnoommm
+        sNomFichier = sNomPath + "\" + sNomNote
 
         rtfAnsiText.Generate()
         police.Dispose()
@@ -204,7 +204,7 @@ Module Calcul
             'lancement de la note de calcul dans frmEdit ou WORD
             Select Case nControleur
 
-                '«««««««««««««  ouverture dans MSW  »»»»»»»»»»»»»»»»
+                '«««««««««««««  ouverture dans frmEdit  »»»»»»»»»»»»»»»»
                 Case 1
 
                     'Creating a new instance of the frmEd form:
@@ -218,8 +218,6 @@ Module Calcul
                 Case 2
                     'affichage de la note de calcul hors access dans
                     'Afficher le rapport WORD
-                    Dim strPath As String
-                    strPath = My.Application.Info.DirectoryPath
                     Dim word As New ProcessStartInfo("word.exe")
                     word.WindowStyle = ProcessWindowStyle.Normal
                     word.Arguments = sNomFichier
@@ -229,27 +227,15 @@ Module Calcul
             End Select
             '#######################################################################
         Catch ex As Exception
-            sToto1 = "Impossible d'afficher la note de calcul" + vbNewLine & "Exception: " + ex.Message + ex.StackTrace
-            MsgBox(sToto1, MsgBoxStyle.Exclamation, "Sub Calcul_Eclairage")
+            sMessage = "Impossible d'afficher la note de calcul" + vbNewLine & "Exception: " + ex.Message + ex.StackTrace
+            MsgBox(sMessage, MsgBoxStyle.Exclamation, "Sub Calcul_Eclairage")
         End Try
 
     End Sub
 
     'Function qui replace / par _
-    Private Function Mise_en_Forme_date(ByVal Toto As String) As String
-        Dim totoFichier0 As String
-        Dim totoFichier1 As String
-        Dim totoFichier2 As String
-        Dim totoFichier As String
-
-
-        totoFichier0 = Replace(Toto, "/", "_")
-        totoFichier1 = Replace(totoFichier0, " ", "_")
-        totoFichier2 = Replace(totoFichier1, ":", "_")
-        totoFichier = totoFichier2
-
-
-        Mise_en_Forme_date = totoFichier
+    Private Function Mise_en_Forme_date(ByVal sDate As String) As String
+        Mise_en_Forme_date = Replace(Replace(Replace(sDate, "/", "_"), " ", "_"), ":", "_")
     End Function
 
 #End Region
