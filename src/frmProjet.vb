@@ -82,11 +82,11 @@ Public Class frmProjet
         Gestion_Keypress(e, TextEcl)
     End Sub
     Private Sub btnOK_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles btnOK.Click
-        Dim Organe As Boolean = True
+        Dim bOK As Boolean = True
         ' Reads the boxes before Dispose, while the controls still exist. After the format message
         ' the dialog stays open so the box can be corrected.
-        Lecture(Organe)
-        If Not Organe Then Return
+        Lecture(bOK)
+        If Not bOK Then Return
         Me.Dispose()
         Me.Finalize()
     End Sub
@@ -108,29 +108,18 @@ Public Class frmProjet
         If General.a <> 0 Then
             TextNom.Text = local
             ' "#0.00" keeps one integer digit and two decimals, so 0.5 shows as "0.50".
-            Dim StrA As String = Format(General.a, "#0.00")
-            Texta.Text = StrA
-            Dim StrB As String = Format(General.b, "#0.00")
-            Textb.Text = StrB
-            Dim StrD As String = Format(General.d, "#0.00")
-            Textd.Text = StrD
-            Dim H As String = Format(General.h1, "#0.00")
-            Texth1.Text = H
-            Dim Pl As String = Format(General.Uplaf, "0.00")
-            Textpl.Text = Pl
-            Dim M As String = Format(General.Umur, "0.00")
-            Textmur.Text = M
-            Dim Pu As String = Format(General.Uplanutile, "0.00")
-            Textplutil.Text = Pu
+            Texta.Text = Format(General.a, "#0.00")
+            Textb.Text = Format(General.b, "#0.00")
+            Textd.Text = Format(General.d, "#0.00")
+            Texth1.Text = Format(General.h1, "#0.00")
+            Textpl.Text = Format(General.Uplaf, "0.00")
+            Textmur.Text = Format(General.Umur, "0.00")
+            Textplutil.Text = Format(General.Uplanutile, "0.00")
             ' The "#0" pattern keeps one digit, so a zero prints as "0" and reads back with CInt.
-            Dim StrNb As String = Format(General.nb, "#0")
-            Textnb.Text = StrNb
-            Dim Flux As String = Format(General.Flux, "#0")
-            Textflux.Text = Flux
-            Dim rend As String = Format(General.rend, "0.00")
-            Textrend.Text = rend
-            Dim Ecl As String = Format(General.Ecl, "###0")
-            TextEcl.Text = Ecl
+            Textnb.Text = Format(General.nb, "#0")
+            Textflux.Text = Format(General.Flux, "#0")
+            Textrend.Text = Format(General.rend, "0.00")
+            TextEcl.Text = Format(General.Ecl, "###0")
         End If
     End Sub
     ''' <summary>
