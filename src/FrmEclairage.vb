@@ -61,9 +61,9 @@ Public Class FrmEclairage
     '****************************************************************************************************
     '  Nom de la Procedure       : Lecture_chaine
     '  Objet                      : Extrait de la variable chaine, le nom de la structure definie par l utilisateur
-    '  Parametres d'entree        : toto : chaine de caracteres contenant le nom de l'eclairage
+    '  Parametres d'entree        : chemin : chemin du fichier projet, ramené au nom du fichier
     '****************************************************************************************************
-    Private Sub Lecture_chaine(ByRef toto As String)
+    Private Sub Lecture_chaine(ByRef chemin As String)
         'Extrait de la variable chaine le nom de la structure définie par l'utilisateur
         Try
             'definition de la structure
@@ -72,16 +72,16 @@ Public Class FrmEclairage
             ' variable temporaire
             Dim longueur_tp As Integer
             'supprime les espaces avant et apres
-            toto = Trim(toto)
+            chemin = Trim(chemin)
             ' longueur de la chaine initiale
-            longueur_ch = Len(toto)
+            longueur_ch = Len(chemin)
             'Recherche de la position du caractere séparateur
-            longueur_slash = InStrRev(toto, "\")
+            longueur_slash = InStrRev(chemin, "\")
             ' Number of characters after the last backslash. Example: "C:\data\p.txt" has length
             ' 13 and the last "\" at 8, so the 5 characters "p.txt" are kept. With no backslash
             ' InStrRev gives 0 and the whole string is kept.
             longueur_tp = longueur_ch - longueur_slash
-            toto = Microsoft.VisualBasic.Right(toto, longueur_tp)
+            chemin = Microsoft.VisualBasic.Right(chemin, longueur_tp)
         Catch ex As Exception
             'nop...
         End Try
