@@ -67,7 +67,7 @@ Partial Class frmEdit
         Me.barrerStripButton = New System.Windows.Forms.ToolStripButton
         Me.ToolStripSeparator8 = New System.Windows.Forms.ToolStripSeparator
         Me.cboFontFamily = New System.Windows.Forms.ToolStripComboBox
-        Me.couleurfondStripButton = New System.Windows.Forms.ToolStripButton
+        Me.policeStripButton = New System.Windows.Forms.ToolStripButton
         Me.cboTaille = New System.Windows.Forms.ToolStripComboBox
         Me.couleurtexteStripButton = New System.Windows.Forms.ToolStripButton
         Me.couleurfondToolStripButton = New System.Windows.Forms.ToolStripButton
@@ -307,7 +307,7 @@ Partial Class frmEdit
         'ToolStrip1
         '
         Me.ToolStrip1.Dock = System.Windows.Forms.DockStyle.None
-        Me.ToolStrip1.Items.AddRange(New System.Windows.Forms.ToolStripItem() {Me.NouveauToolStripButton, Me.OuvrirToolStripButton, Me.EnregistrerToolStripButton, Me.toolStripSeparator6, Me.CouperToolStripButton, Me.CopierToolStripButton, Me.CollerToolStripButton, Me.toolStripSeparator7, Me.AnnulerStripButton, Me.retablirStripButton, Me.ToolStripSeparator10, Me.GrasStripButton, Me.ItalicStripButton, Me.soulignerStripButton, Me.barrerStripButton, Me.ToolStripSeparator8, Me.cboFontFamily, Me.couleurfondStripButton, Me.cboTaille, Me.couleurtexteStripButton, Me.couleurfondToolStripButton, Me.ToolStripSeparator9, Me.retraitStripButton, Me.retirerretraitStripButton, Me.AlignementGaucheToolstripButton, Me.centrerToolStripButton1, Me.AlignementdroitToolStripButton, Me.ToolStripSeparator11, Me.pucesStripButton})
+        Me.ToolStrip1.Items.AddRange(New System.Windows.Forms.ToolStripItem() {Me.NouveauToolStripButton, Me.OuvrirToolStripButton, Me.EnregistrerToolStripButton, Me.toolStripSeparator6, Me.CouperToolStripButton, Me.CopierToolStripButton, Me.CollerToolStripButton, Me.toolStripSeparator7, Me.AnnulerStripButton, Me.retablirStripButton, Me.ToolStripSeparator10, Me.GrasStripButton, Me.ItalicStripButton, Me.soulignerStripButton, Me.barrerStripButton, Me.ToolStripSeparator8, Me.cboFontFamily, Me.policeStripButton, Me.cboTaille, Me.couleurtexteStripButton, Me.couleurfondToolStripButton, Me.ToolStripSeparator9, Me.retraitStripButton, Me.retirerretraitStripButton, Me.AlignementGaucheToolstripButton, Me.centrerToolStripButton1, Me.AlignementdroitToolStripButton, Me.ToolStripSeparator11, Me.pucesStripButton})
         Me.ToolStrip1.Location = New System.Drawing.Point(3, 0)
         Me.ToolStrip1.Name = "ToolStrip1"
         Me.ToolStrip1.Size = New System.Drawing.Size(731, 25)
@@ -454,14 +454,14 @@ Partial Class frmEdit
         Me.cboFontFamily.Name = "cboFontFamily"
         Me.cboFontFamily.Size = New System.Drawing.Size(121, 25)
         '
-        'couleurfondStripButton
+        'policeStripButton
         '
-        Me.couleurfondStripButton.DisplayStyle = System.Windows.Forms.ToolStripItemDisplayStyle.Image
-        Me.couleurfondStripButton.Image = CType(resources.GetObject("couleurfondStripButton.Image"), System.Drawing.Image)
-        Me.couleurfondStripButton.ImageTransparentColor = System.Drawing.Color.Magenta
-        Me.couleurfondStripButton.Name = "couleurfondStripButton"
-        Me.couleurfondStripButton.Size = New System.Drawing.Size(23, 22)
-        Me.couleurfondStripButton.Text = "&?"
+        Me.policeStripButton.DisplayStyle = System.Windows.Forms.ToolStripItemDisplayStyle.Image
+        Me.policeStripButton.Image = CType(resources.GetObject("policeStripButton.Image"), System.Drawing.Image)
+        Me.policeStripButton.ImageTransparentColor = System.Drawing.Color.Magenta
+        Me.policeStripButton.Name = "policeStripButton"
+        Me.policeStripButton.Size = New System.Drawing.Size(23, 22)
+        Me.policeStripButton.Text = "&?"
         '
         'cboTaille
         '
@@ -636,7 +636,7 @@ Partial Class frmEdit
     Friend WithEvents barrerStripButton As System.Windows.Forms.ToolStripButton
     Friend WithEvents ToolStripSeparator8 As System.Windows.Forms.ToolStripSeparator
     Friend WithEvents cboFontFamily As System.Windows.Forms.ToolStripComboBox
-    Friend WithEvents couleurfondStripButton As System.Windows.Forms.ToolStripButton
+    Friend WithEvents policeStripButton As System.Windows.Forms.ToolStripButton
     Friend WithEvents cboTaille As System.Windows.Forms.ToolStripComboBox
     Friend WithEvents couleurtexteStripButton As System.Windows.Forms.ToolStripButton
     Friend WithEvents couleurfondToolStripButton As System.Windows.Forms.ToolStripButton

@@ -12,7 +12,7 @@ Public Partial Class frmEdit
     Dim strDocTitre As String
     Public Event ExitApplication As EventHandler
 
-    Private Sub MainForm_Load(ByVal sender As Object, ByVal e As EventArgs) Handles Me.Load
+    Private Sub frmEdit_Load(ByVal sender As Object, ByVal e As EventArgs) Handles Me.Load
         ' oStyle_selection must exist before any selection or toolbar handler runs, because they
         ' all read and write it.
         oStyle_selection = New Style_selection()
@@ -29,7 +29,6 @@ Public Partial Class frmEdit
 
 
     Public Sub Affichage_frmEdit(ByVal fichier As String)
-        Dim RepApplic As String = My.Application.Info.DirectoryPath
         ' The form is shown before the load: a RichTextBox whose window is created after LoadFile
         ' loses the loaded formatting under Mono. On a load failure the form stays visible.
         Me.Visible = True
@@ -249,7 +248,7 @@ Public Partial Class frmEdit
     ''' <summary>
     ''' This button opens the font dialog through police.
     ''' </summary>
-    Private Sub couleurfondStripButton_Click(ByVal sender As Object, ByVal e As EventArgs) Handles couleurfondStripButton.Click
+    Private Sub policeStripButton_Click(ByVal sender As Object, ByVal e As EventArgs) Handles policeStripButton.Click
         police()
     End Sub
 
@@ -653,7 +652,7 @@ Public Partial Class frmEdit
     ''' would be lost.
     ''' </summary>
     Public Sub recreer_style_selection()
-        Dim oselftfont As Font
+        Dim nouvelle_police As Font
         Dim fs As System.Drawing.FontStyle
         Try
             'déterminer les styles
@@ -678,8 +677,8 @@ Public Partial Class frmEdit
 
             ' If building the Font throws, the catch below skips all three assignments and the
             ' selection keeps its formatting.
-            oselftfont = New Font(oStyle_selection.police, oStyle_selection.taille, fs)
-            RichTextBox1.SelectionFont = oselftfont
+            nouvelle_police = New Font(oStyle_selection.police, oStyle_selection.taille, fs)
+            RichTextBox1.SelectionFont = nouvelle_police
             RichTextBox1.SelectionBackColor = oStyle_selection.couleur_fond
             RichTextBox1.SelectionColor = oStyle_selection.couleur
 
@@ -905,12 +904,10 @@ Public Partial Class frmEdit
         Dim dialog As New FontDialog
         Try
             With dialog
-                .Font = dialog.Font
                 .ShowColor = True
                 .ShowApply = True
                 .ShowEffects = True
                 .ShowHelp = False
-                .Color = dialog.Color
                 .AllowScriptChange = True
                 .AllowSimulations = True
                 .AllowVectorFonts = True
@@ -960,7 +957,6 @@ Public Partial Class frmEdit
            RGB(0, 0, 255)}
         Try
             With ColorDialog1
-                .Color = ColorDialog1.Color
                 .CustomColors = CustomColors
                 .AllowFullOpen = True
                 .AnyColor = True
@@ -1002,7 +998,6 @@ Public Partial Class frmEdit
 
         Try
             With ColorDialog1
-                .Color = ColorDialog1.Color
                 .CustomColors = CustomColors
                 .AllowFullOpen = True
                 .AnyColor = True
@@ -1386,7 +1381,6 @@ Public Partial Class frmEdit
 
     Public Function SetSelectionFont(ByVal face As String) As Boolean
         Dim cf As New STRUCT_CHAR_FORMAT
-        cf = New STRUCT_CHAR_FORMAT()
         ' cbSize must hold the marshalled size so the control knows which CHARFORMAT layout it is
         ' reading.
         cf.cbSize = Marshal.SizeOf(cf)
@@ -1413,7 +1407,6 @@ Public Partial Class frmEdit
 
     Public Function SetSelectionSize(ByVal size As Integer) As Boolean
         Dim cf As New STRUCT_CHAR_FORMAT
-        cf = New STRUCT_CHAR_FORMAT()
         cf.cbSize = Marshal.SizeOf(cf)
         cf.dwMask = Convert.ToUInt32(CFM_SIZE)
         ' yHeight is in twips, 20 per point. For example, 12 points gives 240.
@@ -1466,7 +1459,6 @@ Public Partial Class frmEdit
     ''' </summary>
     Private Function SetSelectionStyle(ByVal mask As Integer, ByVal effect As Integer) As Boolean
         Dim cf As New STRUCT_CHAR_FORMAT
-        cf = New STRUCT_CHAR_FORMAT()
         cf.cbSize = Marshal.SizeOf(cf)
         cf.dwMask = Convert.ToUInt32(mask)
         cf.dwEffects = Convert.ToUInt32(effect)
